@@ -58,9 +58,10 @@ Private Sub cmdkundenneu_Click(ByVal sender As System.Object, ByVal e As System.
             If (CustomersBO1.Save = MicroFour.StrataFrame.Data.SaveUndoResult.Success) = True Then
 
             Else
-                ' The buttons below still return to browse mode after a failed save, and the
-                ' unsaved row stays in the business object.
+                ' After a failed save the page stays in edit mode, so the row can be saved again or
+                ' undone.
                 MsgBox("Fehler beim Speichern")
+                Exit Sub
             End If
         End If
 

@@ -242,6 +242,7 @@ Partial Class Form2
         '
         Me.txtfirstname.BindingEditable = True
         Me.txtfirstname.BindingField = "cust_FirstName"
+        Me.txtfirstname.BusinessObject = Me.CustomersBO1
         Me.txtfirstname.BusinessObjectEvaluated = True
         Me.txtfirstname.DataBindings.Add(New System.Windows.Forms.Binding("Text", Me.BBSCustomers, "cust_FirstName", True))
         Me.txtfirstname.Location = New System.Drawing.Point(79, 44)

@@ -32,6 +32,7 @@ Public Class Form2
         cmdkundendelete.Enabled = False
         BBSCustomers.BusinessObject.Add()
         BBSCustomers.BusinessObject.Edit()
+        leditmode = True
         TGBKunden.Enabled = True
         txtfirstname.Focus()
 
@@ -53,13 +54,14 @@ Public Class Form2
 
             Else
                 MsgBox("Fehler beim Speichern")
-
+                leditmode = True
+                Exit Sub
             End If
         End If
 
 
-        ' This runs even when nothing was dirty or Save failed, so the form always returns to the
-        ' browse state set at loading.
+        ' This runs when nothing was dirty or Save succeeded; after a failed Save the record can be
+        ' saved again or undone.
         cmdkundenneu.Enabled = True
         cmdkundenedit.Enabled = True
         cmdkundensave.Enabled = False

@@ -261,7 +261,7 @@ Namespace MicroFour.StrataFrame.Business
                     ' A new row whose key is left empty gets the key that the database assigned.
                     AddHandler adapter.RowUpdated,
                         Sub(sender, e)
-                            If e.StatementType = StatementType.Insert AndAlso PrimaryKeyFields.Length = 1 AndAlso e.Row.IsNull(PrimaryKeyFields(0)) Then
+                            If e.Errors Is Nothing AndAlso e.StatementType = StatementType.Insert AndAlso PrimaryKeyFields.Length = 1 AndAlso e.Row.IsNull(PrimaryKeyFields(0)) Then
                                 e.Row(PrimaryKeyFields(0)) = New SqliteCommand("SELECT last_insert_rowid()", connection).ExecuteScalar()
                             End If
                         End Sub

@@ -54,11 +54,16 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Sub SaveThatTheDatabaseRefusesShowsTheError()
+    Sub SaveThatTheDatabaseRefusesShowsTheErrorAndCanBeTriedAgain()
         Database.Execute("create trigger refuse before insert on Customers begin select raise(abort, 'refused'); end")
         NewCustomer("Anna", "Berg")
         Assert.Equal("Fehler beim Speichern", MessageShownBy(AddressOf form.cmdkundensave.PerformClick))
         Assert.Equal(2L, Database.Execute("select count(*) from Customers"))
+        AssertEditState(form.TGBKunden, form.ThemedToolStrip2)
+
+        Database.Execute("drop trigger refuse")
+        Assert.Null(MessageShownBy(AddressOf form.cmdkundensave.PerformClick))
+        Assert.Equal(1L, Database.Execute("select count(*) from Customers where cust_pk = 3 and cust_FirstName = 'Anna' and cust_LastName = 'Berg'"))
         AssertBrowseState(form.TGBKunden, form.ThemedToolStrip2)
     End Sub
 

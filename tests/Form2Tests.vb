@@ -29,6 +29,20 @@ Public Class Form2Tests
     End Sub
 
     <Fact>
+    Sub SaveThatTheDatabaseRefusesKeepsTheNewRowToUndo()
+        Database.Execute("create trigger refuse before insert on Customers begin select raise(abort, 'refused'); end")
+        form.cmdkundenneu.PerformClick()
+        form.txtfirstname.Text = "Anna"
+        Assert.Equal("Fehler beim Speichern", MessageShownBy(AddressOf form.cmdkundensave.PerformClick))
+        AssertEditState(form.TGBKunden, form.ThemedToolStrip2)
+
+        form.cmdkundenundo.PerformClick()
+        Assert.False(form.CustomersBO1.IsDirty)
+        Assert.Equal(2, form.dgvkunden.Rows.Count)
+        AssertBrowseState(form.TGBKunden, form.ThemedToolStrip2)
+    End Sub
+
+    <Fact>
     Sub EditAndDeleteOnBothFormsOnlyShowTheMessage()
         Using form1 As Form1 = Shown(New Form1())
             For Each button As Windows.Forms.ToolStripButton In {form1.cmdkundenedit, form1.cmdkundendelete, form.cmdkundenedit, form.cmdkundendelete}

@@ -38,6 +38,11 @@ Module Screen
         Assert.Equal({True, True, False, False, True}, buttons.Items.Cast(Of ToolStripItem).Take(5).Select(Function(b) b.Enabled).ToArray())
     End Sub
 
+    Sub AssertEditState(ByVal group As Control, ByVal buttons As ToolStrip)
+        Assert.True(group.Enabled)
+        Assert.Equal({False, False, True, True, False}, buttons.Items.Cast(Of ToolStripItem).Take(5).Select(Function(b) b.Enabled).ToArray())
+    End Sub
+
 End Module
 
 ' Each test opens a new form of type T over two customers.
