@@ -35,13 +35,18 @@ Module Screen
 
     Sub AssertBrowseState(ByVal group As Control, ByVal buttons As ToolStrip)
         Assert.False(group.Enabled)
-        Assert.Equal({True, True, False, False, True}, buttons.Items.Cast(Of ToolStripItem).Take(5).Select(Function(b) b.Enabled).ToArray())
+        Assert.Equal({True, True, False, False, True}, ButtonsEnabled(buttons))
     End Sub
 
     Sub AssertEditState(ByVal group As Control, ByVal buttons As ToolStrip)
         Assert.True(group.Enabled)
-        Assert.Equal({False, False, True, True, False}, buttons.Items.Cast(Of ToolStripItem).Take(5).Select(Function(b) b.Enabled).ToArray())
+        Assert.Equal({False, False, True, True, False}, ButtonsEnabled(buttons))
     End Sub
+
+    ' New, Edit, Save, Undo and Delete, in that order.
+    Private Function ButtonsEnabled(ByVal buttons As ToolStrip) As Boolean()
+        Return buttons.Items.Cast(Of ToolStripItem).Take(5).Select(Function(b) b.Enabled).ToArray()
+    End Function
 
 End Module
 
