@@ -4,7 +4,7 @@ Imports MicroFour.StrataFrame.Business
 Public Class Form1
     Dim lEditmode = False
 
-    Private Sub ThemedGroupBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TGBKunden.Load
+    Private Sub TGBKunden_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TGBKunden.Load
 
     End Sub
 
