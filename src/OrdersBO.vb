@@ -477,11 +477,11 @@ Public Class OrdersBO
         _FieldLengths.Add("or_Version", 0)
 
         _FieldNativeDbTypes = New System.Collections.Generic.Dictionary(Of String, Integer)(5)
-        _FieldNativeDbTypes.Add("or_pk", 8)
-        _FieldNativeDbTypes.Add("or_cust_pk", 8)
-        _FieldNativeDbTypes.Add("or_ponumber", 12)
-        _FieldNativeDbTypes.Add("or_Created", 4)
-        _FieldNativeDbTypes.Add("or_Version", 8)
+        _FieldNativeDbTypes.Add("or_pk", System.Data.SqlDbType.Int)
+        _FieldNativeDbTypes.Add("or_cust_pk", System.Data.SqlDbType.Int)
+        _FieldNativeDbTypes.Add("or_ponumber", System.Data.SqlDbType.NVarChar)
+        _FieldNativeDbTypes.Add("or_Created", System.Data.SqlDbType.DateTime)
+        _FieldNativeDbTypes.Add("or_Version", System.Data.SqlDbType.Int)
 
         ' Created with no entries, so no field here is mapped to a permission key.
         _FieldPermissionKeys = New System.Collections.Generic.Dictionary(Of String, String)(5)
